@@ -32,4 +32,20 @@ Module MainModule
     Public LoggedIn As Boolean
     Public GMessage, Alert As String
 
+    Function ReadPage(ByVal url As String) As String
+        Dim sr As New System.IO.StreamReader(System.Net.WebRequest.Create(url).GetResponse.GetResponseStream)
+        ReadPage = Trim(sr.ReadToEnd).Replace("<br />", vbLf)
+        sr.Close()
+    End Function
+
+    Sub ShowPage(ByVal rtb As RichTextBox, ByVal tmr As System.Windows.Forms.Timer, ByVal url As String)
+        Try
+            rtb.Text = ReadPage(url & "?username=" & UName & "&password=" & PWord)
+        Catch ex As Exception
+            tmr.Stop()
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.OkOnly, "Error")
+            tmr.Start()
+        End Try
+    End Sub
+
 End Module

@@ -1,0 +1,60 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmBazaar
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.rtbbazaar = New System.Windows.Forms.RichTextBox
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.SuspendLayout()
+        '
+        'rtbbazaar
+        '
+        Me.rtbbazaar.BackColor = System.Drawing.Color.Lavender
+        Me.rtbbazaar.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.rtbbazaar.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.rtbbazaar.ForeColor = System.Drawing.Color.DarkBlue
+        Me.rtbbazaar.Location = New System.Drawing.Point(0, 0)
+        Me.rtbbazaar.Name = "rtbbazaar"
+        Me.rtbbazaar.ReadOnly = True
+        Me.rtbbazaar.Size = New System.Drawing.Size(420, 500)
+        Me.rtbbazaar.TabIndex = 0
+        Me.rtbbazaar.Text = ""
+        '
+        'Timer1
+        '
+        Me.Timer1.Enabled = True
+        Me.Timer1.Interval = 2000
+        '
+        'frmBazaar
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(420, 500)
+        Me.Controls.Add(Me.rtbbazaar)
+        Me.MaximizeBox = False
+        Me.Name = "frmBazaar"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Bazaar Bhav"
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents rtbbazaar As System.Windows.Forms.RichTextBox
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+End Class
