@@ -307,6 +307,7 @@ Public Class MDIMain
         ColorDialog1.Color = Me.ForeColor
         ColorDialog1.ShowDialog()
         MarketWatch.dgvmarket.RowsDefaultCellStyle.ForeColor = ColorDialog1.Color
+        MWFColor = ColorDialog1.Color
         Me.ForeColor = ColorDialog1.Color
         SaveToFile()
     End Sub
@@ -315,6 +316,7 @@ Public Class MDIMain
         ColorDialog1.Color = Me.BackColor
         ColorDialog1.ShowDialog()
         MarketWatch.dgvmarket.RowsDefaultCellStyle.BackColor = ColorDialog1.Color
+        MWBColor = ColorDialog1.Color
         Me.BackColor = ColorDialog1.Color
         SaveToFile()
     End Sub

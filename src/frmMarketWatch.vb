@@ -342,6 +342,13 @@ Public Class frmMarketWatch
                             If status(i - 2, j) = 2 Then dgvmarket.Rows(i - 2).Cells(j).Style.ForeColor = MWFColor
                         Next
                     Next
+                    ShowRate(MDIMain.lblval1, AItem1, Item1, NewVal1)
+                    ShowRate(MDIMain.lblval2, AItem2, Item2, NewVal2)
+                    ShowRate(MDIMain.lblval3, AItem3, Item3, NewVal3)
+                    ShowRate(MDIMain.lblval4, AItem4, Item4, NewVal4)
+                    ShowRate(MDIMain.lblval5, AItem5, Item5, NewVal5)
+                    ShowRate(MDIMain.lblval6, AItem6, Item6, NewVal6)
+                    ShowRate(MDIMain.lblval7, AItem7, Item7, NewVal7)
                     rows = dgvmarket.Rows.Count
                     If exl = True Then
                         For i = 0 To rows - 2
@@ -367,6 +374,10 @@ Public Class frmMarketWatch
             MDIMain.StatusStrip.Items.Item(2).Text = ex.Message
             Threading.Thread.Sleep(100)
         End Try
+    End Sub
+
+    Private Sub ShowRate(ByVal lbl As ToolStripStatusLabel, ByVal aitem As String, ByVal item As String, ByVal newval As Single)
+        If aitem <> "" Then lbl.Text = item & " : " & newval Else lbl.Text = ""
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick

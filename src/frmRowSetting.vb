@@ -122,6 +122,7 @@ Public Class frmRowSetting
     Private Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click
         Try
             Dim sw As New StreamWriter(AppPath & "\RowSettings.txt")
+            sw.NewLine = vbCrLf
             n = lstselected.Items.Count
             For i = 0 To n - 1
                 sw.WriteLine(lstselected.Items.Item(i))
