@@ -123,10 +123,10 @@ Public Class RunningApp
         Return UI(Function() MarketWatch)
     End Function
 
-    ' The grid's data rows, each as its cells' texts joined by commas.
+    ' The grid's data rows, each as its filled cells' texts joined by commas.
     Public Function Grid() As List(Of String)
         Return UI(Function() MarketWatch.dgvmarket.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).
-            Select(Function(r) String.Join(",", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToList)
+            Select(Function(r) String.Join(",", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value)).TrimEnd(","c)).ToList)
     End Function
 
     ' Quits through Login → Exit, answering Yes and then any other box, as a user would.
