@@ -4,17 +4,23 @@ Imports Xunit
 
 Public Class SettingsTests
 
-    ' Opens a Settings dialog through its menu item, makes the choice on the dialog and closes it with OK.
+    ' Clicks a Settings menu item; a timer started first makes the choice on the dialog it opens and closes
+    ' it with OK, as a user would. Returns once the item's handler has returned.
     Private Shared Sub Pick(ByVal app As RunningApp, ByVal item As ToolStripMenuItem, ByVal choose As Action)
-        app.Post(Sub() item.PerformClick())
-        RunningApp.WaitFor(Function() app.Forms(Of Form).Any(Function(f) f.Modal))
         app.UI(Function()
-                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).First(Function(f) f.Modal)
-                   choose()
-                   dialog.DialogResult = DialogResult.OK
-                   Return dialog.GetType.FullName
+                   Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
+                   AddHandler answer.Tick, Sub()
+                                               Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal And f.Visible)
+                                               If dialog Is Nothing Then Return
+                                               answer.Stop()
+                                               choose()
+                                               dialog.DialogResult = DialogResult.OK
+                                           End Sub
+                   answer.Start()
+                   item.PerformClick()
+                   answer.Dispose()
+                   Return True
                End Function)
-        RunningApp.WaitFor(Function() Not app.Forms(Of Form).Any(Function(f) f.Modal))
     End Sub
 
     <Fact>

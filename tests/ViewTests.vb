@@ -39,9 +39,9 @@ Public Class ViewTests
             RunningApp.Server.Stop()
             Try
                 app.Post(Sub() app.Main.mnuhajir.PerformClick())
-                RunningApp.WaitFor(Function() app.Forms(Of Form).Any(Function(f) f.Modal))
+                RunningApp.WaitFor(Function() app.Forms(Of Form).Any(Function(f) f.Modal And f.Visible))
                 Threading.Thread.Sleep(2500)
-                Assert.Single(app.Forms(Of Form).Where(Function(f) f.Modal))
+                Assert.Single(app.Forms(Of Form).Where(Function(f) f.Modal And f.Visible))
                 Assert.StartsWith("Error: ", app.Answer())
             Finally
                 RunningApp.Server.Start()
