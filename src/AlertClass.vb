@@ -8,7 +8,7 @@ Public Class AlertClass
         Dim answer As String
         Do While LoggedIn
             Try
-                answer = ReadPage("http://www.liveview.example/M/Alerts/GetNewAlerts.aspx?username=" & UName & "&password=" & PWord)
+                answer = ReadPage("http://www.liveview.example/M/Alerts/GetNewAlerts.aspx?username=" & Uri.EscapeDataString(UName) & "&password=" & Uri.EscapeDataString(PWord))
                 If answer <> "" Then
                     If Alert <> "" Then answer = Alert & vbLf & answer
                     Alert = answer

@@ -140,7 +140,7 @@ Public Class MDIMain
     Sub SaveToFile()
 
         Try
-            Dim wtr As New System.IO.StreamWriter(AppPath & "\Settings.txt")
+            Using wtr As New System.IO.StreamWriter(AppPath & "\Settings.txt")
 
 
             tc = System.ComponentModel.TypeDescriptor.GetConverter(GetType(System.Drawing.Font))
@@ -168,7 +168,7 @@ Public Class MDIMain
 
             wtr.WriteLine(StrCol)
 
-            wtr.Close()
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message & ex.StackTrace, , "Error in Save Setting")
@@ -228,14 +228,14 @@ Public Class MDIMain
                     Try
                         MarketWatch.Timer1.Enabled = False
                         LoggedIn = False
-                        System.Windows.Forms.Application.CommonAppDataRegistry.SetValue("User", UName)
-                        System.Windows.Forms.Application.CommonAppDataRegistry.SetValue("Pass", PWord)
+                        System.Windows.Forms.Application.UserAppDataRegistry.SetValue("User", UName)
+                        System.Windows.Forms.Application.UserAppDataRegistry.SetValue("Pass", PWord)
                         SaveToFile()
                     Catch ex As Exception
 
                     End Try
                     urlstr = "http://www.liveview.example/M/Logout.aspx"
-                    newurlstr = urlstr & "?username=" & UName & "&password=" & PWord
+                    newurlstr = urlstr & "?username=" & Uri.EscapeDataString(UName) & "&password=" & Uri.EscapeDataString(PWord)
                     request = System.Net.HttpWebRequest.Create(newurlstr)
                     response = request.GetResponse
                     st = response.GetResponseStream
@@ -260,6 +260,7 @@ Public Class MDIMain
             End If
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & ex.StackTrace, , "Error in Exit")
+            Application.Exit()
 
         End Try
     End Sub
@@ -304,7 +305,7 @@ Public Class MDIMain
     End Sub
 
     Private Sub mnuforecolor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuforecolor.Click
-        ColorDialog1.Color = Me.ForeColor
+        ColorDialog1.Color = MWFColor
         ColorDialog1.ShowDialog()
         MarketWatch.dgvmarket.RowsDefaultCellStyle.ForeColor = ColorDialog1.Color
         MWFColor = ColorDialog1.Color
@@ -313,7 +314,7 @@ Public Class MDIMain
     End Sub
 
     Private Sub mnubackcolor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnubackcolor.Click
-        ColorDialog1.Color = Me.BackColor
+        ColorDialog1.Color = MWBColor
         ColorDialog1.ShowDialog()
         MarketWatch.dgvmarket.RowsDefaultCellStyle.BackColor = ColorDialog1.Color
         MWBColor = ColorDialog1.Color
@@ -377,7 +378,7 @@ Public Class MDIMain
                     MarketWatch.dgvmarket.Columns(i).Visible = False
                 Next
                 For i = 0 To MarketWatch.dgvmarket.Columns.Count - 1
-                    If StrCol.Contains(MarketWatch.dgvmarket.Columns(i).HeaderText) Then
+                    If StrCol.Contains("'" & MarketWatch.dgvmarket.Columns(i).HeaderText & "'") Then
                         MarketWatch.dgvmarket.Columns(i).Visible = True
                     End If
                 Next
@@ -437,7 +438,7 @@ Public Class MDIMain
     Private Sub mnualert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnualert.Click
         Try
             urlstr = "http://www.liveview.example/M/Alerts/GetAllAlerts.aspx"
-            newurlstr = urlstr & "?username=" & UName & "&password=" & PWord
+            newurlstr = urlstr & "?username=" & Uri.EscapeDataString(UName) & "&password=" & Uri.EscapeDataString(PWord)
             request = System.Net.HttpWebRequest.Create(newurlstr)
             response = request.GetResponse
             st = response.GetResponseStream
@@ -461,7 +462,7 @@ Public Class MDIMain
     Private Sub mnualertsmall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnualertsmall.Click
         Try
             urlstr = "http://www.liveview.example/M3/Alerts/GetAllAlertssms.aspx"
-            newurlstr = urlstr & "?username=" & UName & "&password=" & PWord
+            newurlstr = urlstr & "?username=" & Uri.EscapeDataString(UName) & "&password=" & Uri.EscapeDataString(PWord)
             request = System.Net.HttpWebRequest.Create(newurlstr)
             response = request.GetResponse
             st = response.GetResponseStream

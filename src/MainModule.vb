@@ -40,7 +40,7 @@ Module MainModule
 
     Sub ShowPage(ByVal rtb As RichTextBox, ByVal tmr As System.Windows.Forms.Timer, ByVal url As String)
         Try
-            rtb.Text = ReadPage(url & "?username=" & UName & "&password=" & PWord)
+            rtb.Text = ReadPage(url & "?username=" & Uri.EscapeDataString(UName) & "&password=" & Uri.EscapeDataString(PWord))
         Catch ex As Exception
             tmr.Stop()
             MsgBox(ex.Message + ex.Source, MsgBoxStyle.OkOnly, "Error")

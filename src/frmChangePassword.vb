@@ -11,7 +11,7 @@ Public Class frmChangePassword
         Else
             Try
                 urlstr = "http://www.liveview.example/M/ChangePassword.aspx"
-                newurlstr = urlstr & "?username=" & UName & "&password=" & PWord & "&newpassword=" & txtnew.Text
+                newurlstr = urlstr & "?username=" & Uri.EscapeDataString(UName) & "&password=" & Uri.EscapeDataString(PWord) & "&newpassword=" & Uri.EscapeDataString(txtnew.Text)
                 answer = ReadPage(newurlstr)
                 If answer.ToLower.Contains("successful") = True Then
                     PWord = txtnew.Text

@@ -4,8 +4,8 @@ Public Class frmLogin
     Dim urlstr, newurlstr, answer As String
 
     Private Sub frmLogin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        txtusername.Text = System.Windows.Forms.Application.CommonAppDataRegistry.GetValue("User", "")
-        txtpassword.Text = System.Windows.Forms.Application.CommonAppDataRegistry.GetValue("Pass", "")
+        txtusername.Text = System.Windows.Forms.Application.UserAppDataRegistry.GetValue("User", "")
+        txtpassword.Text = System.Windows.Forms.Application.UserAppDataRegistry.GetValue("Pass", "")
     End Sub
 
     Private Sub cmdlogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdlogin.Click
@@ -15,7 +15,7 @@ Public Class frmLogin
         End If
         Try
             urlstr = "http://www.liveview.example/M/Login.aspx"
-            newurlstr = urlstr & "?username=" & txtusername.Text & "&password=" & txtpassword.Text
+            newurlstr = urlstr & "?username=" & Uri.EscapeDataString(txtusername.Text) & "&password=" & Uri.EscapeDataString(txtpassword.Text)
             answer = ReadPage(newurlstr)
             If answer.ToLower.Contains("successful") = True Then
                 UName = txtusername.Text

@@ -65,10 +65,10 @@ Public Class frmMarketWatch
             first = True
             exl = False
             urlstr = "http://www.marketfeed.example/app/M/ExcelEnable.aspx"
-            newurlstr = urlstr & "?username=" & UName & "&password=" & PWord
+            newurlstr = urlstr & "?username=" & Uri.EscapeDataString(UName) & "&password=" & Uri.EscapeDataString(PWord)
             request = WebRequest.Create(newurlstr)
-            response = request.GetResponse
             request.Timeout = 3000
+            response = request.GetResponse
             headerdata = response.GetResponseHeader("ExcelEnable")
             st = response.GetResponseStream()
             sr = New StreamReader(st)
@@ -102,7 +102,7 @@ Public Class frmMarketWatch
                     dgvmarket.Columns(i).Visible = False
                 Next
                 For i = 0 To dgvmarket.Columns.Count - 1
-                    If StrCol.Contains(dgvmarket.Columns(i).HeaderText) Then
+                    If StrCol.Contains("'" & dgvmarket.Columns(i).HeaderText & "'") Then
                         dgvmarket.Columns(i).Visible = True
                     End If
                 Next
@@ -154,6 +154,7 @@ Public Class frmMarketWatch
                 End Select
                 i = i + 1
             Loop
+            MyStream.Close()
         End If
     End Sub
     Function FindTime(ByVal line0 As String) As String
@@ -186,7 +187,7 @@ Public Class frmMarketWatch
                 myscripts = myscripts.Substring(0, myscripts.Length - 1)
             End If
             urlstr = "http://www.marketfeed.example/app/M/ViewInfo2.aspx"
-            newurlstr = urlstr & "?username=" & UName & "&password=" & PWord & "&symbol=" & myscripts
+            newurlstr = urlstr & "?username=" & Uri.EscapeDataString(UName) & "&password=" & Uri.EscapeDataString(PWord) & "&symbol=" & myscripts
             request = WebRequest.Create(newurlstr)
             response = request.GetResponse
             headerdata = response.GetResponseHeader("Data")
@@ -301,7 +302,7 @@ Public Class frmMarketWatch
                                         Else
                                             dgvmarket.Rows(p - 2).Cells(k).Value = a(j)
                                             j = j + 1
-                                            status(i - 2, k) = a(j)
+                                            status(p - 2, k) = a(j)
                                             k = k + 1
                                         End If
                                     Next
@@ -309,25 +310,25 @@ Public Class frmMarketWatch
                                 End If
                             Next
                             If AItem1 <> "" Then
-                                If a(0) = AItem1 Then NewVal1 = dgvmarket.Rows(i - 2).Cells(ltpcol).Value + ItemVal1
+                                If dgvmarket.Rows(p - 2).Cells(0).Value = AItem1 Then NewVal1 = dgvmarket.Rows(p - 2).Cells(ltpcol).Value + ItemVal1
                             End If
                             If AItem2 <> "" Then
-                                If a(0) = AItem2 Then NewVal2 = dgvmarket.Rows(i - 2).Cells(ltpcol).Value + ItemVal2
+                                If dgvmarket.Rows(p - 2).Cells(0).Value = AItem2 Then NewVal2 = dgvmarket.Rows(p - 2).Cells(ltpcol).Value + ItemVal2
                             End If
                             If AItem3 <> "" Then
-                                If a(0) = AItem3 Then NewVal3 = dgvmarket.Rows(i - 2).Cells(ltpcol).Value + ItemVal3
+                                If dgvmarket.Rows(p - 2).Cells(0).Value = AItem3 Then NewVal3 = dgvmarket.Rows(p - 2).Cells(ltpcol).Value + ItemVal3
                             End If
                             If AItem4 <> "" Then
-                                If a(0) = AItem4 Then NewVal4 = dgvmarket.Rows(i - 2).Cells(ltpcol).Value + ItemVal4
+                                If dgvmarket.Rows(p - 2).Cells(0).Value = AItem4 Then NewVal4 = dgvmarket.Rows(p - 2).Cells(ltpcol).Value + ItemVal4
                             End If
                             If AItem5 <> "" Then
-                                If a(0) = AItem5 Then NewVal5 = dgvmarket.Rows(i - 2).Cells(ltpcol).Value + ItemVal5
+                                If dgvmarket.Rows(p - 2).Cells(0).Value = AItem5 Then NewVal5 = dgvmarket.Rows(p - 2).Cells(ltpcol).Value + ItemVal5
                             End If
                             If AItem6 <> "" Then
-                                If a(0) = AItem6 Then NewVal6 = dgvmarket.Rows(i - 2).Cells(ltpcol).Value + ItemVal6
+                                If dgvmarket.Rows(p - 2).Cells(0).Value = AItem6 Then NewVal6 = dgvmarket.Rows(p - 2).Cells(ltpcol).Value + ItemVal6
                             End If
                             If AItem7 <> "" Then
-                                If a(0) = AItem7 Then NewVal7 = dgvmarket.Rows(i - 2).Cells(ltpcol).Value + ItemVal7
+                                If dgvmarket.Rows(p - 2).Cells(0).Value = AItem7 Then NewVal7 = dgvmarket.Rows(p - 2).Cells(ltpcol).Value + ItemVal7
                             End If
                         Next
                         dgvmarket.Refresh()
@@ -383,8 +384,8 @@ Public Class frmMarketWatch
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ReadData()
         If ipchange = True And cnt >= 5 Then
-            MsgBox("Your IP Address Changed. Please Logout and Login again.", vbOKOnly, "IP Address Change")
             Timer1.Enabled = False
+            MsgBox("Your IP Address Changed. Please Logout and Login again.", vbOKOnly, "IP Address Change")
         End If
     End Sub
 

@@ -22,11 +22,10 @@ Public Class frmRowSetting
 
             lsttotal.Items.Clear()
             urlstr = "http://www.quotes-server.example/quotes/M/GetType.aspx"
-            newurlstr = urlstr + "?username=" & UName
+            newurlstr = urlstr + "?username=" & Uri.EscapeDataString(UName)
             request = WebRequest.Create(newurlstr)
-            response = request.GetResponse()
-
             request.Timeout = 3000
+            response = request.GetResponse()
 
             st = response.GetResponseStream()
 
@@ -140,14 +139,14 @@ Public Class frmRowSetting
     End Sub
 
     Private Sub cmddisplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddisplay.Click
+        Try
         If cmbindex.Text <> "" Then
             lsttotal.Items.Clear()
             urlstr = "http://www.quotes-server.example/quotes/M/getsymbols1.aspx"
-            newurlstr = urlstr + "?username=" & UName & "&password=" & PWord & "&type=" & cmbindex.Text
+            newurlstr = urlstr + "?username=" & Uri.EscapeDataString(UName) & "&password=" & Uri.EscapeDataString(PWord) & "&type=" & Uri.EscapeDataString(cmbindex.Text)
             request = WebRequest.Create(newurlstr)
-            response = request.GetResponse()
-
             request.Timeout = 3000
+            response = request.GetResponse()
 
             st = response.GetResponseStream()
 
@@ -162,6 +161,9 @@ Public Class frmRowSetting
             Next
 
         End If
+        Catch ex As Exception
+            MsgBox(ex.Message & ex.StackTrace, , "Error in Display Items")
+        End Try
 
     End Sub
 End Class

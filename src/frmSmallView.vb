@@ -14,10 +14,10 @@ Public Class frmSmallView
     Private Sub frmSmallView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             urlstr = "http://www.quotes-server.example/quotes/M3/GetSymbols.aspx"
-            newurlstr = urlstr + "?username=" + UName + "&password=" + PWord
+            newurlstr = urlstr + "?username=" + Uri.EscapeDataString(UName) + "&password=" + Uri.EscapeDataString(PWord)
             request = System.Net.WebRequest.Create(newurlstr)
-            response = request.GetResponse
             request.Timeout = 3000
+            response = request.GetResponse
             st = response.GetResponseStream
             sr = New System.IO.StreamReader(st)
             answer = sr.ReadToEnd
@@ -37,10 +37,10 @@ Public Class frmSmallView
         If Not cmbgroup.Text = "" Then
             Try
                 urlstr = "http://www.quotes-server.example/quotes/M3/MViewInfo.aspx"
-                newurlstr = urlstr + "?username=" + UName + "&password=" + PWord + "&Group=" + cmbgroup.Text
+                newurlstr = urlstr + "?username=" + Uri.EscapeDataString(UName) + "&password=" + Uri.EscapeDataString(PWord) + "&Group=" + Uri.EscapeDataString(cmbgroup.Text)
                 request = System.Net.WebRequest.Create(newurlstr)
-                response = request.GetResponse
                 request.Timeout = 3000
+                response = request.GetResponse
                 st = response.GetResponseStream
                 sr = New System.IO.StreamReader(st)
                 answer = sr.ReadToEnd

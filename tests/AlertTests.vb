@@ -16,7 +16,7 @@ Public Class AlertTests
     <Fact>
     Public Sub AlertMenusShowAllTheAlertsAndTheirShortForms()
         Using app As New RunningApp
-            app.SignIn("ravi", "ravi123")
+            app.SignIn("sita", "sita&123")
             app.Post(Sub() app.Main.mnualert.PerformClick())
             Assert.StartsWith("Buy GOLD 05FEB2027 above 62200, target 62600, stop loss 61950." & vbLf & "Sell CRUDEOIL 19JAN2027 below 6100, target 6020, stop loss 6160.", MessageWindow(app, "Alert Messages"))
             app.Post(Sub() app.Main.mnualertsmall.PerformClick())
@@ -29,7 +29,7 @@ Public Class AlertTests
     <Fact>
     Public Sub ANewAlertPopsUpWithinSeconds()
         Using app As New RunningApp
-            app.SignIn("amit", "amit123")
+            app.SignIn("sita", "sita&123")
             File.AppendAllText(Path.Combine(RunningApp.DataFolder, "alerts.txt"), "Book profit in SILVER at 74500.|SILVER exit 74500" & vbLf)
             RunningApp.WaitFor(Function() app.UI(Function() app.Forms(Of frmMessage).Any(Function(f) f.Text = "Alert" AndAlso f.rtbmessage.Text.EndsWith("Book profit in SILVER at 74500."))))
         End Using
@@ -54,11 +54,11 @@ Public Class AlertTests
             change("neha123", "neha456", "neha789")
             Assert.Equal("Change Password: New Password and Confirm Password do not Match.", app.Answer())
             Assert.Equal("neha123", PWord)
-            change("neha123", "neha456", "neha456")
+            change("neha123", "neha&456", "neha&456")
             Assert.Equal("Change Password: Password Changed Successfully.", app.Answer())
-            Assert.Equal("neha456", PWord)
+            Assert.Equal("neha&456", PWord)
             Assert.Equal("Invalid User Name or Password.", ReadPage("http://www.liveview.example/M/Login.aspx?username=neha&password=neha123"))
-            Assert.Equal("Login successful.", ReadPage("http://www.liveview.example/M/Login.aspx?username=neha&password=neha456"))
+            Assert.Equal("Login successful.", ReadPage("http://www.liveview.example/M/Login.aspx?username=neha&password=neha%26456"))
         End Using
     End Sub
 

@@ -114,10 +114,15 @@ Public Class RunningApp
         If wait Then WaitFor(Function() UI(Function() LoggedIn AndAlso MainModule.Login.IsDisposed))
     End Sub
 
+    ' The user's password in the stand-in's users.txt.
+    Public Shared Function Password(ByVal user As String) As String
+        Return File.ReadAllLines(Path.Combine(DataFolder, "users.txt")).First(Function(l) l.StartsWith(user & ",")).Substring(user.Length + 1)
+    End Function
+
     ' Logs in and opens Market → MarketWatch, with these keys in RowSettings.txt; returns once the grid is filled.
     Public Function OpenMarketWatch(ByVal user As String, ByVal ParamArray keys As String()) As frmMarketWatch
         File.WriteAllText(Path.Combine(Folder, "RowSettings.txt"), String.Concat(keys.Select(Function(k) k & vbCrLf)))
-        SignIn(user, user & "123")
+        SignIn(user, Password(user))
         Post(Sub() Main.mnumarketwatch.PerformClick())
         WaitFor(Function() UI(Function() MarketWatch IsNot Nothing AndAlso MarketWatch.dgvmarket.RowCount > keys.Length))
         Return UI(Function() MarketWatch)

@@ -31,7 +31,7 @@ Public Class LoginTests
     <Fact>
     Public Sub ExitAsksLogsOutAndQuits()
         Using app As New RunningApp
-            app.SignIn("ravi", "ravi123")
+            app.SignIn("sita", "sita&123")
             app.Post(Sub() app.Main.mnuexit.PerformClick())
             Assert.Equal("Lorlenor Live View: Are You Sure Want To Quit From This Application ?", app.Answer("No"))
             Assert.True(app.Running And LoggedIn)
@@ -39,7 +39,7 @@ Public Class LoginTests
             app.Answer("Yes")
             Assert.Equal("Logged Out: Successfully Logged Out.", app.Answer())
             RunningApp.WaitFor(Function() Not app.Running)
-            Assert.Equal("User is not Logged In.", ReadPage("http://www.liveview.example/M/Logout.aspx?username=ravi&password=ravi123"))
+            Assert.Equal("User is not Logged In.", ReadPage("http://www.liveview.example/M/Logout.aspx?username=sita&password=sita%26123"))
         End Using
     End Sub
 End Class

@@ -8,7 +8,7 @@ Public Class MarketWatchTests
     <Fact>
     Public Sub GridShowsTheChosenKeysInOrderWithTheServersHeadsAndChangingValues()
         Using app As New RunningApp
-            app.OpenMarketWatch("amit", Silver, Gold, Nifty)
+            app.OpenMarketWatch("sita", Silver, Gold, Nifty)
             Assert.Equal("Symbol,Expiry,Exchange,Bid,Ask,LTP,High,Low,Open,Close", app.UI(Function() String.Join(",", MarketWatch.dgvmarket.Columns.Cast(Of DataGridViewColumn).Take(10).Select(Function(c) c.HeaderText))))
             Dim first As List(Of String) = app.Grid()
             Assert.Equal({Silver, Gold, Nifty}, first.Select(Function(r) String.Join("-", r.Split(","c).Take(3))))
@@ -17,11 +17,13 @@ Public Class MarketWatchTests
         End Using
     End Sub
 
-    ' After each refresh, LTP's cell against the value of the refresh before: up, down and unchanged colours.
+    ' After each refresh, LTP's cell against the value of the refresh before: up, down and unchanged colours,
+    ' also when the feed's lines come in another order than the grid's rows.
     <Fact>
     Public Sub ValueCellsAreColouredByTheirMove()
         Using app As New RunningApp
-            app.OpenMarketWatch("amit", Gold)
+            app.OpenMarketWatch("amit", Gold, Silver)
+            app.Post(Sub() RowStr = Silver & vbCrLf & Gold & vbCrLf)
             Dim seen As New List(Of String)
             Dim last As Single = 0
             app.UI(Function()
@@ -58,6 +60,7 @@ Public Class MarketWatchTests
     Public Sub CostingRatesAreSavedAndShownAsTheBaseItemsLtpPlusTheirValue()
         Using app As New RunningApp
             app.OpenMarketWatch("amit", Gold, Silver)
+            app.Post(Sub() RowStr = Silver & vbCrLf & Gold & vbCrLf)
             app.Post(Sub() app.Main.mnuaddcolumn.PerformClick())
             RunningApp.WaitFor(Function() app.UI(Function() CastingRate IsNot Nothing AndAlso CastingRate.dgvcost.RowCount = 7))
             app.Post(Sub()

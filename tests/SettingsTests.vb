@@ -26,7 +26,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub SelectScriptsSavesTheChosenKeysInOrderAndTheMarketWatchReloads()
         Using app As New RunningApp
-            app.SignIn("ravi", "ravi123")
+            app.SignIn("sita", "sita&123")
             app.Post(Sub() app.Main.mnumarketwatch.PerformClick())
             RunningApp.WaitFor(Function() app.UI(Function() RSetting IsNot Nothing AndAlso RSetting.Visible And RSetting.cmbindex.Items.Count = 3))
             Dim chosen As Func(Of String) = Function() app.UI(Function() String.Join(" ", RSetting.lstselected.Items.Cast(Of String)))
@@ -61,12 +61,20 @@ Public Class SettingsTests
             RunningApp.WaitFor(Function() app.Grid().Select(Function(r) r.Split(","c)(0)).SequenceEqual({"SILVER", "GOLD"}))
             act(Sub() RSetting.cmdremoveall.PerformClick())
             Assert.Equal("", chosen())
+            RunningApp.Server.Stop()
+            Try
+                app.Post(Sub() RSetting.cmddisplay.PerformClick())
+                Assert.StartsWith("Error in Display Items: ", app.Answer())
+            Finally
+                RunningApp.Server.Start()
+            End Try
         End Using
     End Sub
 
     <Fact>
     Public Sub SelectColumnsShowsOnlyTheCheckedColumnsAfterARestartToo()
         Dim shown As Func(Of RunningApp, String) = Function(app) app.UI(Function() String.Join(",", MarketWatch.dgvmarket.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText)))
+        Application.CommonAppDataRegistry.DeleteValue("Pass", False)
         Using app As New RunningApp
             app.OpenMarketWatch("ravi", "GOLD-05FEB2027-MCX")
             app.UI(Function()
@@ -83,6 +91,8 @@ Public Class SettingsTests
         End Using
         Using app As New RunningApp(False)
             Assert.StartsWith("'Symbol','Expiry','Exchange','Ask','LTP'", StrCol)
+            Assert.Equal("ravi/ravi123", app.UI(Function() MainModule.Login.txtusername.Text & "/" & MainModule.Login.txtpassword.Text))
+            Assert.Null(Application.CommonAppDataRegistry.GetValue("Pass"))
             app.OpenMarketWatch("ravi", "GOLD-05FEB2027-MCX")
             Assert.StartsWith("Symbol,Expiry,Exchange,Ask,LTP,High,Low,Open,Column11", shown(app))
         End Using

@@ -6,7 +6,7 @@ Public Class ViewTests
     <Fact>
     Public Sub SmallViewListsTheGroupsAndShowsTheChosenGroupsRates()
         Using app As New RunningApp
-            app.SignIn("ravi", "ravi123")
+            app.SignIn("sita", "sita&123")
             app.Post(Sub() app.Main.mnusmall.PerformClick())
             RunningApp.WaitFor(Function() app.UI(Function() SmallView IsNot Nothing AndAlso SmallView.cmbgroup.Items.Count > 0))
             Assert.Equal("MCX,COMEX,INDEX", app.UI(Function() String.Join(",", SmallView.cmbgroup.Items.Cast(Of String))))
@@ -19,7 +19,7 @@ Public Class ViewTests
     <Fact>
     Public Sub HajirAndBazaarBhavShowTheirRatesAndUpdateWhileOpen()
         Using app As New RunningApp
-            app.SignIn("ravi", "ravi123")
+            app.SignIn("sita", "sita&123")
             app.Post(Sub() app.Main.mnuhajir.PerformClick())
             app.Post(Sub() app.Main.mnubazaar.PerformClick())
             RunningApp.WaitFor(Function() app.UI(Function() HajirBhav IsNot Nothing AndAlso HajirBhav.rtbhajir.Text <> "" AndAlso BazaarBhav IsNot Nothing AndAlso BazaarBhav.rtbbazaar.Text <> ""))
