@@ -60,8 +60,8 @@ Partial Class MDIMain
         Me.mnubackcolor = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuhigh = New System.Windows.Forms.ToolStripMenuItem
         Me.mnulow = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnubachhigh = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnubacklow = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuforehigh = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuforelow = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuchangepassword = New System.Windows.Forms.ToolStripMenuItem
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
@@ -331,7 +331,7 @@ Partial Class MDIMain
         '
         'SettingsMenu
         '
-        Me.SettingsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnurows, Me.mnucolumns, Me.mnufont, Me.mnuforecolor, Me.mnubackcolor, Me.mnuhigh, Me.mnulow, Me.mnubachhigh, Me.mnubacklow, Me.ToolStripMenuItem1})
+        Me.SettingsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnurows, Me.mnucolumns, Me.mnufont, Me.mnuforecolor, Me.mnubackcolor, Me.mnuhigh, Me.mnulow, Me.mnuforehigh, Me.mnuforelow, Me.ToolStripMenuItem1})
         Me.SettingsMenu.ForeColor = System.Drawing.Color.DarkBlue
         Me.SettingsMenu.Name = "SettingsMenu"
         Me.SettingsMenu.Size = New System.Drawing.Size(82, 22)
@@ -386,19 +386,19 @@ Partial Class MDIMain
         Me.mnulow.Size = New System.Drawing.Size(280, 22)
         Me.mnulow.Text = "HighLight - Back &Low Color"
         '
-        'mnubachhigh
+        'mnuforehigh
         '
-        Me.mnubachhigh.ForeColor = System.Drawing.Color.DarkBlue
-        Me.mnubachhigh.Name = "mnubachhigh"
-        Me.mnubachhigh.Size = New System.Drawing.Size(280, 22)
-        Me.mnubachhigh.Text = "HighLight - Fore High Color"
+        Me.mnuforehigh.ForeColor = System.Drawing.Color.DarkBlue
+        Me.mnuforehigh.Name = "mnuforehigh"
+        Me.mnuforehigh.Size = New System.Drawing.Size(280, 22)
+        Me.mnuforehigh.Text = "HighLight - Fore High Color"
         '
-        'mnubacklow
+        'mnuforelow
         '
-        Me.mnubacklow.ForeColor = System.Drawing.Color.DarkBlue
-        Me.mnubacklow.Name = "mnubacklow"
-        Me.mnubacklow.Size = New System.Drawing.Size(280, 22)
-        Me.mnubacklow.Text = "HighLight - Fore Low Color"
+        Me.mnuforelow.ForeColor = System.Drawing.Color.DarkBlue
+        Me.mnuforelow.Name = "mnuforelow"
+        Me.mnuforelow.Size = New System.Drawing.Size(280, 22)
+        Me.mnuforelow.Text = "HighLight - Fore Low Color"
         '
         'ToolStripMenuItem1
         '
@@ -582,8 +582,8 @@ Partial Class MDIMain
     Friend WithEvents chklst1 As System.Windows.Forms.CheckedListBox
     Friend WithEvents cmdok1 As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents mnubachhigh As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnubacklow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuforehigh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuforelow As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuaddcolumn As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblval1 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblval2 As System.Windows.Forms.ToolStripStatusLabel

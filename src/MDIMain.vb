@@ -406,14 +406,14 @@ Public Class MDIMain
     End Sub
 
   
-    Private Sub mnubachhigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnubachhigh.Click
+    Private Sub mnuforehigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuforehigh.Click
         ColorDialog1.Color = ForeHigh
         ColorDialog1.ShowDialog()
         ForeHigh = ColorDialog1.Color
         SaveToFile()
     End Sub
 
-    Private Sub mnubacklow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnubacklow.Click
+    Private Sub mnuforelow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuforelow.Click
         ColorDialog1.Color = ForeLow
         ColorDialog1.ShowDialog()
         ForeLow = ColorDialog1.Color

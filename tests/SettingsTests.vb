@@ -115,8 +115,8 @@ Public Class SettingsTests
             Pick(app, app.Main.mnubackcolor, Sub() app.Main.ColorDialog1.Color = Color.Navy)
             Pick(app, app.Main.mnuhigh, Sub() app.Main.ColorDialog1.Color = Color.Blue)
             Pick(app, app.Main.mnulow, Sub() app.Main.ColorDialog1.Color = Color.Yellow)
-            Pick(app, app.Main.mnubachhigh, Sub() app.Main.ColorDialog1.Color = Color.Black)
-            Pick(app, app.Main.mnubacklow, Sub() app.Main.ColorDialog1.Color = Color.Gray)
+            Pick(app, app.Main.mnuforehigh, Sub() app.Main.ColorDialog1.Color = Color.Black)
+            Pick(app, app.Main.mnuforelow, Sub() app.Main.ColorDialog1.Color = Color.Gray)
             Assert.Equal(16, app.UI(Function() MarketWatch.dgvmarket.Font.Size))
             ' Open (column 8) does not move: its cell takes the grid's own colours at the next refresh.
             RunningApp.WaitFor(Function() app.UI(Function() MarketWatch.dgvmarket.Rows(0).Cells(8).Style.BackColor = Color.Navy And MarketWatch.dgvmarket.Rows(0).Cells(8).Style.ForeColor = Color.Orange))
