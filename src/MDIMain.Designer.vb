@@ -42,7 +42,7 @@ Partial Class MDIMain
         Me.ViewMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.mnumarketwatch = New System.Windows.Forms.ToolStripMenuItem
         Me.mnusmall = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuaddcolumn = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnucostingrate = New System.Windows.Forms.ToolStripMenuItem
         Me.HelpMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuaboutus = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuStrip = New System.Windows.Forms.MenuStrip
@@ -233,7 +233,7 @@ Partial Class MDIMain
         '
         'ViewMenu
         '
-        Me.ViewMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnumarketwatch, Me.mnusmall, Me.mnuaddcolumn})
+        Me.ViewMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnumarketwatch, Me.mnusmall, Me.mnucostingrate})
         Me.ViewMenu.ForeColor = System.Drawing.Color.DarkBlue
         Me.ViewMenu.Name = "ViewMenu"
         Me.ViewMenu.Size = New System.Drawing.Size(73, 22)
@@ -253,12 +253,12 @@ Partial Class MDIMain
         Me.mnusmall.Size = New System.Drawing.Size(229, 22)
         Me.mnusmall.Text = "Small View"
         '
-        'mnuaddcolumn
+        'mnucostingrate
         '
-        Me.mnuaddcolumn.ForeColor = System.Drawing.Color.DarkBlue
-        Me.mnuaddcolumn.Name = "mnuaddcolumn"
-        Me.mnuaddcolumn.Size = New System.Drawing.Size(229, 22)
-        Me.mnuaddcolumn.Text = "Costing Rate Setting"
+        Me.mnucostingrate.ForeColor = System.Drawing.Color.DarkBlue
+        Me.mnucostingrate.Name = "mnucostingrate"
+        Me.mnucostingrate.Size = New System.Drawing.Size(229, 22)
+        Me.mnucostingrate.Text = "Costing Rate Setting"
         '
         'HelpMenu
         '
@@ -584,7 +584,7 @@ Partial Class MDIMain
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents mnuforehigh As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuforelow As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuaddcolumn As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnucostingrate As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblval1 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblval2 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip

@@ -420,7 +420,7 @@ Public Class MDIMain
         SaveToFile()
     End Sub
 
-    Private Sub mnuaddcolumn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuaddcolumn.Click
+    Private Sub mnucostingrate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnucostingrate.Click
         If IsNothing(CastingRate) = False Then
             If CastingRate.IsDisposed = False Then
                 CastingRate.Show()

@@ -61,7 +61,7 @@ Public Class MarketWatchTests
         Using app As New RunningApp
             app.OpenMarketWatch("amit", Gold, Silver)
             app.Post(Sub() RowStr = Silver & vbCrLf & Gold & vbCrLf)
-            app.Post(Sub() app.Main.mnuaddcolumn.PerformClick())
+            app.Post(Sub() app.Main.mnucostingrate.PerformClick())
             RunningApp.WaitFor(Function() app.UI(Function() CastingRate IsNot Nothing AndAlso CastingRate.dgvcost.RowCount = 7))
             app.Post(Sub()
                          CastingRate.dgvcost.Rows(0).SetValues("GOLD", "Gold Cost", "100")
