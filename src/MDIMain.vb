@@ -421,17 +421,17 @@ Public Class MDIMain
     End Sub
 
     Private Sub mnucostingrate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnucostingrate.Click
-        If IsNothing(CastingRate) = False Then
-            If CastingRate.IsDisposed = False Then
-                CastingRate.Show()
-                CastingRate.BringToFront()
+        If IsNothing(CostingRate) = False Then
+            If CostingRate.IsDisposed = False Then
+                CostingRate.Show()
+                CostingRate.BringToFront()
             Else
-                CastingRate = New frmCastingRate
-                CastingRate.Show()
+                CostingRate = New frmCostingRate
+                CostingRate.Show()
             End If
         Else
-            CastingRate = New frmCastingRate
-            CastingRate.Show()
+            CostingRate = New frmCostingRate
+            CostingRate.Show()
         End If
     End Sub
 

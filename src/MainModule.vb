@@ -4,7 +4,7 @@ Module MainModule
     Public AbtUs As frmAboutUs
     Public MainForm As MDIMain
     Public MarketWatch As frmMarketWatch
-    Public CastingRate As frmCastingRate
+    Public CostingRate As frmCostingRate
     Public RSetting As frmRowSetting
     Public ChPassword As frmChangePassword
     Public IndexInfo As frmIndexView

@@ -1,9 +1,9 @@
 Imports System.IO
 
-Public Class frmCastingRate
+Public Class frmCostingRate
     Dim i As Integer
 
-    Private Sub frmCastingRate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCostingRate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dgvcost.Rows.Clear()
         dgvcost.Rows.Add(AItem1, Item1, ItemVal1)
         dgvcost.Rows.Add(AItem2, Item2, ItemVal2)

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmCastingRate
+Partial Class frmCostingRate
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -78,7 +78,7 @@ Partial Class frmCastingRate
         Me.cmdclose.TabIndex = 2
         Me.cmdclose.Text = "Close"
         '
-        'frmCastingRate
+        'frmCostingRate
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -90,7 +90,7 @@ Partial Class frmCastingRate
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmCastingRate"
+        Me.Name = "frmCostingRate"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Costing Rate Setting"
         CType(Me.dgvcost, System.ComponentModel.ISupportInitialize).EndInit()
