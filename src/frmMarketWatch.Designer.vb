@@ -36,7 +36,7 @@ Partial Class frmMarketWatch
         Me.Column7 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Column8 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Column9 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Colimn10 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Column10 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Column11 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Column12 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Column13 = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -59,7 +59,7 @@ Partial Class frmMarketWatch
         DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.dgvmarket.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.dgvmarket.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dgvmarket.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3, Me.Column4, Me.Column5, Me.Column6, Me.Column7, Me.Column8, Me.Column9, Me.Colimn10, Me.Column11, Me.Column12, Me.Column13, Me.Column14, Me.Column15, Me.Column16})
+        Me.dgvmarket.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3, Me.Column4, Me.Column5, Me.Column6, Me.Column7, Me.Column8, Me.Column9, Me.Column10, Me.Column11, Me.Column12, Me.Column13, Me.Column14, Me.Column15, Me.Column16})
         Me.dgvmarket.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvmarket.Location = New System.Drawing.Point(0, 0)
         Me.dgvmarket.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
@@ -152,12 +152,12 @@ Partial Class frmMarketWatch
         Me.Column9.Name = "Column9"
         Me.Column9.ReadOnly = True
         '
-        'Colimn10
+        'Column10
         '
-        Me.Colimn10.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
-        Me.Colimn10.HeaderText = "Column10"
-        Me.Colimn10.Name = "Colimn10"
-        Me.Colimn10.ReadOnly = True
+        Me.Column10.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        Me.Column10.HeaderText = "Column10"
+        Me.Column10.Name = "Column10"
+        Me.Column10.ReadOnly = True
         '
         'Column11
         '
@@ -234,7 +234,7 @@ Partial Class frmMarketWatch
     Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Colimn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column11 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column12 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column13 As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -30,7 +30,7 @@ Partial Class frmRowSetting
         Me.cmdremoveall = New System.Windows.Forms.Button
         Me.cmddown = New System.Windows.Forms.Button
         Me.cmdup = New System.Windows.Forms.Button
-        Me.UsernameLabel = New System.Windows.Forms.Label
+        Me.AllItemsLabel = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
         Me.cmbindex = New System.Windows.Forms.ComboBox
         Me.Label2 = New System.Windows.Forms.Label
@@ -143,18 +143,18 @@ Partial Class frmRowSetting
         Me.cmdup.TabIndex = 303
         Me.cmdup.Text = "Move Up"
         '
-        'UsernameLabel
+        'AllItemsLabel
         '
-        Me.UsernameLabel.AutoSize = True
-        Me.UsernameLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.UsernameLabel.ForeColor = System.Drawing.Color.Firebrick
-        Me.UsernameLabel.Location = New System.Drawing.Point(16, 57)
-        Me.UsernameLabel.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
-        Me.UsernameLabel.Name = "UsernameLabel"
-        Me.UsernameLabel.Size = New System.Drawing.Size(72, 18)
-        Me.UsernameLabel.TabIndex = 305
-        Me.UsernameLabel.Text = "All Items"
-        Me.UsernameLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.AllItemsLabel.AutoSize = True
+        Me.AllItemsLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AllItemsLabel.ForeColor = System.Drawing.Color.Firebrick
+        Me.AllItemsLabel.Location = New System.Drawing.Point(16, 57)
+        Me.AllItemsLabel.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
+        Me.AllItemsLabel.Name = "AllItemsLabel"
+        Me.AllItemsLabel.Size = New System.Drawing.Size(72, 18)
+        Me.AllItemsLabel.TabIndex = 305
+        Me.AllItemsLabel.Text = "All Items"
+        Me.AllItemsLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label1
         '
@@ -209,7 +209,7 @@ Partial Class frmRowSetting
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.cmbindex)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.UsernameLabel)
+        Me.Controls.Add(Me.AllItemsLabel)
         Me.Controls.Add(Me.cmddown)
         Me.Controls.Add(Me.cmdup)
         Me.Controls.Add(Me.cmdaddall)
@@ -238,7 +238,7 @@ Partial Class frmRowSetting
     Friend WithEvents cmdremoveall As System.Windows.Forms.Button
     Friend WithEvents cmddown As System.Windows.Forms.Button
     Friend WithEvents cmdup As System.Windows.Forms.Button
-    Friend WithEvents UsernameLabel As System.Windows.Forms.Label
+    Friend WithEvents AllItemsLabel As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents cmbindex As System.Windows.Forms.ComboBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
