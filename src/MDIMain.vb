@@ -38,8 +38,8 @@ Public Class MDIMain
             AppPath = Replace(AppPath, "\bin\debug", "", , , CompareMethod.Text)
             RestoreFromFile()
 
-            StatusStrip.Items(3).Text = "Date---" & Now.ToShortDateString
-            StatusStrip.Items(4).Text = "Time---" & Now.ToLongTimeString
+            lbldate.Text = "Date---" & Now.ToShortDateString
+            lbltime.Text = "Time---" & Now.ToLongTimeString
             Login = New frmLogin
             Login.Show()
 
@@ -178,8 +178,8 @@ Public Class MDIMain
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        StatusStrip.Items(3).Text = "Date---" & Now.ToShortDateString
-        StatusStrip.Items(4).Text = "Time---" & Now.ToLongTimeString
+        lbldate.Text = "Date---" & Now.ToShortDateString
+        lbltime.Text = "Time---" & Now.ToLongTimeString
 
         If Alert <> "" Then
             GMessage = Alert

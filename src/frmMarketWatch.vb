@@ -372,7 +372,7 @@ Public Class frmMarketWatch
             End If
 
         Catch ex As Exception
-            MDIMain.StatusStrip.Items.Item(2).Text = ex.Message
+            MDIMain.lblval2.Text = ex.Message
             Threading.Thread.Sleep(100)
         End Try
     End Sub
