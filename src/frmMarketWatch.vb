@@ -160,8 +160,6 @@ Public Class frmMarketWatch
     Function FindTime(ByVal line0 As String) As String
         Dim tzinfo As TimeZone = TimeZone.CurrentTimeZone
         Dim ts As TimeSpan
-        Dim hr = New String(5) {}
-        Dim min = New String(5) {}
         Dim dt As Date = Date.Now
         Dim utime As Date = Date.UtcNow
         ts = tzinfo.GetUtcOffset(line0)
